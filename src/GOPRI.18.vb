@@ -1,0 +1,20 @@
+Imports System.Data.SqlClient
+
+Partial Public Class GOPRI
+    Inherits System.Windows.Forms.Form
+
+    Private Sub Button6_Click_1(sender As Object, e As EventArgs) Handles Button6.Click
+
+        Msg = MsgBox("枠線有り", MsgBoxStyle.YesNo, "枠線の有無")
+        ' 6 is MsgBoxResult.Yes; any other answer stores 2.
+        If Msg = 6 Then
+            WAKUSEN = 1
+        Else
+            WAKUSEN = 2
+        End If
+
+        PageSet()
+
+    End Sub
+
+End Class
