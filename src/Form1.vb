@@ -285,7 +285,7 @@ Public Class Form1
         MyStr(1) = Format("起動設定 ファイル") & vbNewLine
         MyStr(1) = MyStr(1) & Format("読込エラー Error:000") & vbNewLine
         MsgBox(MyStr(1), MsgBoxStyle.Exclamation, "注意")
-        Me.Close()
+        Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
     End Sub
 
     '　レジストリデータの解読（アルファベット数列）
@@ -1057,7 +1057,9 @@ nnn1:
             'エラーメッセージボックス
             Call ErrorMsgBox()
             If LoadingError = True Then
-                Me.Close()
+                ' The close waits until Load has ended: under Mono a form with a menu cannot be
+                ' closed inside its own Load.
+                Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
                 Exit Sub
             End If
 
@@ -1123,7 +1125,7 @@ nnn1:
         ' Error_000 calls Me.Close, but Load still runs up to this point. Exiting here keeps the
         ' record file from being read.
         If ErrorNo000 = True Then
-            Me.Close()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             Exit Sub
         End If
 
@@ -1134,7 +1136,7 @@ nnn1:
             R(I) = D(I)
         Next I
 
-        Drive = CurDir(0)
+        Drive = CurDir()(0)
         Folder = CurDir()
 
         APPATH = System.Windows.Forms.Application.StartupPath()
@@ -1596,7 +1598,7 @@ ENT:
     End Sub
 
     Private Sub CurDrv()
-        Drive = CurDir(0)
+        Drive = CurDir()(0)
         Folder = CurDir()
     End Sub
 
@@ -1626,7 +1628,7 @@ ENT:
         '　ファイルクロース
         FileClose(filenum)
 
-        CurDrive = CurDir(0)
+        CurDrive = CurDir()(0)
         CurFolder = CurDir()
 
         Dim mySaveFileDialog As System.Windows.Forms.SaveFileDialog = New System.Windows.Forms.SaveFileDialog

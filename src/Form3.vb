@@ -106,4 +106,23 @@ Partial Public Class Form3
 
     End Sub
 
+    '入力欄のクリア
+    Private Sub TextBoxCLS(Optional ByVal parent As Control = Nothing)
+        For Each c As Control In If(parent, Me).Controls
+            If TypeOf c Is TextBox Then c.Text = "" Else TextBoxCLS(c)
+        Next
+    End Sub
+
+    '表示欄（文字の無いラベル）のクリア
+    Private Sub LabelCLS()
+        For Each c As Label In New Label() {Label317, Label32, Label80, Label94, Label89, Label77, Label28, _
+                                            Label26, Label37, Label46, Label50, Label52, Label56, Label62}
+            c.Text = ""
+        Next
+    End Sub
+
+    Private Sub Button302_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button302.Click
+        Close()
+    End Sub
+
 End Class

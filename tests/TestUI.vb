@@ -1,0 +1,130 @@
+Imports System.Collections.Concurrent
+Imports System.Reflection
+Imports System.Runtime.ExceptionServices
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs each test on one thread that owns every form, and answers the modal dialogs (MsgBox,
+''' InputBox, the program's own forms) that the code under test opens, in the order given, as a
+''' person would. A dialog with no answer left is closed and fails the test.
+''' </summary>
+Public Module TestUI
+    Private ReadOnly Work As New BlockingCollection(Of Action)
+    Private ReadOnly Answers As New Queue(Of Action(Of Form))
+    Private ReadOnly Failures As New List(Of String)
+    Private LastHandled As Form
+    Private Ticker As System.Windows.Forms.Timer
+
+    Sub New()
+        Dim t As New Thread(Sub()
+                                For Each job As Action In Work.GetConsumingEnumerable()
+                                    job()
+                                Next
+                            End Sub)
+        t.IsBackground = True
+        t.SetApartmentState(ApartmentState.STA)
+        t.Start()
+    End Sub
+
+    ''' <summary>Runs the test body on the forms' thread; every queued answer must be used.</summary>
+    Public Sub OnUI(body As Action)
+        Dim failure As ExceptionDispatchInfo = Nothing
+        Using done As New ManualResetEventSlim()
+            Work.Add(Sub()
+                         Answers.Clear() : Failures.Clear() : LastHandled = Nothing
+                         Try
+                             body()
+                             If Answers.Count > 0 Then Failures.Add(Answers.Count & " expected dialog(s) never opened")
+                             If Failures.Count > 0 Then Throw New Xunit.Sdk.XunitException(String.Join(vbLf, Failures))
+                         Catch ex As Exception
+                             failure = ExceptionDispatchInfo.Capture(ex)
+                         Finally
+                             For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                 f.Dispose()
+                             Next
+                             done.Set()
+                         End Try
+                     End Sub)
+            If Not done.Wait(TimeSpan.FromSeconds(120)) Then Throw New TimeoutException("test body did not finish")
+        End Using
+        If failure IsNot Nothing Then failure.Throw()
+    End Sub
+
+    ''' <summary>Queues the answers to the next dialogs, one each, in the order they open.</summary>
+    Public Sub Answer(ParamArray steps() As Action(Of Form))
+        For Each stp As Action(Of Form) In steps
+            Answers.Enqueue(stp)
+        Next
+        If Ticker Is Nothing Then
+            Ticker = New System.Windows.Forms.Timer With {.Interval = 50}
+            AddHandler Ticker.Tick, AddressOf Tick
+            Ticker.Start()
+        End If
+    End Sub
+
+    Private Sub Tick(sender As Object, e As EventArgs)
+        Dim top As Form = Nothing
+        For Each f As Form In Application.OpenForms
+            If f.Visible AndAlso f.Modal Then top = f
+        Next
+        If top Is Nothing OrElse top Is LastHandled Then Return
+        LastHandled = top
+        Dim act As Action(Of Form)
+        If Answers.Count > 0 Then
+            act = Answers.Dequeue()
+        Else
+            act = Sub(f)
+                      Failures.Add("unexpected dialog: " & DialogText(f))
+                      f.Close()
+                  End Sub
+        End If
+        top.BeginInvoke(New Action(Sub()
+                                       Try
+                                           act(top)
+                                       Catch ex As Exception
+                                           Failures.Add(ex.Message)
+                                           top.Close()
+                                       End Try
+                                   End Sub))
+    End Sub
+
+    ''' <summary>The caption and message of a dialog: its title, its labels, and the text fields of
+    ''' a message box.</summary>
+    Public Function DialogText(f As Form) As String
+        Dim said As String = f.Text
+        For Each c As Control In f.Controls
+            If TypeOf c Is Label Then said &= vbLf & c.Text
+        Next
+        For Each fi In f.GetType().GetFields(BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.DeclaredOnly)
+            If fi.FieldType Is GetType(String) Then said &= vbLf & CStr(fi.GetValue(f))
+        Next
+        Return said
+    End Function
+
+    ''' <summary>An answer: checks that the dialog says the text, then closes it with the result.</summary>
+    Public Function Says(text As String, Optional result As DialogResult = DialogResult.OK) As Action(Of Form)
+        Return Sub(f)
+                   Dim said = DialogText(f)
+                   If Not said.Contains(text) Then Failures.Add("expected """ & text & """ but the dialog said: " & said)
+                   f.DialogResult = result
+               End Sub
+    End Function
+
+    ''' <summary>An answer to an InputBox: types the text and presses OK.</summary>
+    Public Function Types(text As String) As Action(Of Form)
+        Return Sub(f)
+                   f.Controls.OfType(Of TextBox)().First().Text = text
+                   f.DialogResult = DialogResult.OK
+               End Sub
+    End Function
+
+    ''' <summary>A fresh working save file in a folder of its own, as Form1_Load names it.</summary>
+    Public Function NewSaveFile() As String
+        Dim dir = Path.Combine(Path.GetTempPath(), "bosai3-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir)
+        savefile = Path.Combine(dir, "BOSAIDAT.BSR")
+        Return dir
+    End Function
+End Module
