@@ -1140,7 +1140,7 @@ nnn1:
         Folder = CurDir()
 
         APPATH = System.Windows.Forms.Application.StartupPath()
-        savefile = APPATH + "\BOSAIDAT.BSR"
+        savefile = System.IO.Path.Combine(APPATH, "BOSAIDAT.BSR")
         '
         If FFORM1 = "OLD" Then
         Else
@@ -1732,7 +1732,7 @@ ENT:
     'BOSAIのヘルプ
     Private Sub MenuItem16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem16.Click
 
-        HELPPATH = System.Windows.Forms.Application.StartupPath() & "\BOSAI3.CHM"
+        HELPPATH = System.IO.Path.Combine(System.Windows.Forms.Application.StartupPath(), "BOSAI3.CHM")
 
         Dim Start As Process
         Dim Info As ProcessStartInfo

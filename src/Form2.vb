@@ -17,10 +17,6 @@ Public Class Form2
         Next
         FileClose(filenum)
 
-        If NEWF = 999999 Then
-            Exit Sub
-        End If
-
         If FFORM2 = "OLD" Then
             GoTo JUMPSET12
         Else

@@ -40,6 +40,7 @@ Partial Public Class Form3
             f2 = New Form2
             If FFORM2 = "OLD" Then
                 TextBoxCLS()
+                FileClose(filenum)
                 Exit Sub
             End If
         End If
@@ -119,6 +120,22 @@ Partial Public Class Form3
                                             Label26, Label37, Label46, Label50, Label52, Label56, Label62}
             c.Text = ""
         Next
+    End Sub
+
+    ' 渓床堆積土砂の容積土砂濃度 Cd: 外部入力 takes the entered value into D(53), 内部計算 leaves it
+    ' to Form7. Each clears the other.
+    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
+        If CheckBox1.Checked = False Then Exit Sub
+        CheckBox2.Checked = False
+        D(35) = 1
+        Dim Cd As String = InputBox("流動中の土石流濃度 Cd を入力してください", "Cd の外部入力", Format(D(53), "0.000"))
+        If Cd <> "" Then D(53) = Val(Cd)
+    End Sub
+
+    Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox2.CheckedChanged
+        If CheckBox2.Checked = False Then Exit Sub
+        CheckBox1.Checked = False
+        D(35) = 2
     End Sub
 
     Private Sub Button302_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button302.Click

@@ -18,10 +18,10 @@ Partial Public Class GOPRI
         ' The image paths come from the current working directory, not the program folder, so the
         ' four JPEG files must sit in whatever directory is current when this form loads.
         GRAPPATH0 = System.IO.Directory.GetCurrentDirectory()
-        GRAPPATH1 = GRAPPATH0 + "\Image22.jpg"
-        GRAPPATH2 = GRAPPATH0 + "\Image4.jpg"
-        GRAPPATH3 = GRAPPATH0 + "\Image55.jpg"
-        GRAPPATH4 = GRAPPATH0 + "\Image66.jpg"
+        GRAPPATH1 = System.IO.Path.Combine(GRAPPATH0, "Image22.jpg")
+        GRAPPATH2 = System.IO.Path.Combine(GRAPPATH0, "Image4.jpg")
+        GRAPPATH3 = System.IO.Path.Combine(GRAPPATH0, "Image55.jpg")
+        GRAPPATH4 = System.IO.Path.Combine(GRAPPATH0, "Image66.jpg")
 
         'PRINTEXラベルの初期化
         '-------------------------------------

@@ -120,11 +120,72 @@ Public Module TestUI
                End Sub
     End Function
 
-    ''' <summary>A fresh working save file in a folder of its own, as Form1_Load names it.</summary>
-    Public Function NewSaveFile() As String
+    ''' <summary>An answer to a file dialog: types the path as the file name and presses its
+    ''' Open or Save button.</summary>
+    Public Function Picks(path As String) As Action(Of Form)
+        Return Sub(f)
+                   Dim all = AllControls(f)
+                   all.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
+                   all.OfType(Of Button)().First(Function(b) b.Text.Contains("Save") OrElse b.Text.Contains("Open")).PerformClick()
+               End Sub
+    End Function
+
+    Public Function AllControls(parent As Control) As List(Of Control)
+        Dim found As New List(Of Control)
+        For Each c As Control In parent.Controls
+            found.Add(c)
+            found.AddRange(AllControls(c))
+        Next
+        Return found
+    End Function
+
+    ''' <summary>Clicks a button as a person does, also on a form that is not shown (Form1, whose
+    ''' Load is the licence check).</summary>
+    Public Sub Press(b As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(b, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Record n of a save file as a Double, or as a String with asText.</summary>
+    Public Function Record(file As String, n As Integer, Optional asText As Boolean = False) As Object
+        Dim num = FreeFile()
+        FileOpen(num, file, OpenMode.Random)
+        Try
+            If asText Then
+                Dim t As String = ""
+                FileGet(num, t, n)
+                Return t
+            End If
+            Dim v As Double
+            FileGet(num, v, n)
+            Return v
+        Finally
+            FileClose(num)
+        End Try
+    End Function
+
+    ''' <summary>The main window as Form1_Load leaves it once the licence check has passed: a
+    ''' working save file in a folder of its own and no save file chosen yet. Returns the folder.</summary>
+    Public Function MainWindow(ByRef main As Form1) As String
         Dim dir = Path.Combine(Path.GetTempPath(), "bosai3-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(dir)
         savefile = Path.Combine(dir, "BOSAIDAT.BSR")
+        FFORM1 = "" : NEW1 = 999 : NEWF = 999
+        main = New Form1()
         Return dir
     End Function
+
+    ''' <summary>File > 新規作成 with the user's file in the folder, then Form2 OK with the title and
+    ''' the conventional units and gravel type.</summary>
+    Public Sub NewFileWithBasicData(main As Form1, dir As String, title As String)
+        Answer(Picks(Path.Combine(dir, "user.BSR")))
+        main.MenuItem2.PerformClick()
+        Answer(Sub(f)
+                   Dim f2 = CType(f, Form2)
+                   f2.TextBox201.Text = title
+                   f2.Radio204.Checked = True
+                   f2.Radio206.Checked = True
+                   f2.Button201.PerformClick()
+               End Sub)
+        Press(main.Button101)
+    End Sub
 End Module
