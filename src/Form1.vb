@@ -1737,10 +1737,11 @@ ENT:
         Dim Start As Process
         Dim Info As ProcessStartInfo
         Info = New ProcessStartInfo()
-        Info.FileName = HELPPATH
-        ' Shell execution opens the .CHM with its associated viewer. Process.Start throws if the
-        ' file is missing.
-        Info.UseShellExecute = True
+        ' The desktop's opener (xdg-open) opens the .CHM with its associated viewer: Mono cannot
+        ' shell-execute a document itself.
+        Info.FileName = "xdg-open"
+        Info.Arguments = """" & HELPPATH & """"
+        Info.UseShellExecute = False
         Start = Process.Start(Info)
 
     End Sub

@@ -40,6 +40,27 @@ Public Class FileMenuTests
     End Sub
 
     <Fact>
+    Public Sub HelpOpensTheHelpFileInTheViewer()
+        OnUI(Sub()
+                 Dim main As Form1 = Nothing
+                 MainWindow(main)
+                 main.MenuItem16.PerformClick()
+                 Dim viewer As Process() = {}
+                 For k = 1 To 100
+                     viewer = Process.GetProcessesByName("xchm")
+                     If viewer.Length > 0 Then Exit For
+                     Threading.Thread.Sleep(100)
+                 Next
+                 Assert.NotEmpty(viewer)
+                 Dim commandLine = IO.File.ReadAllText("/proc/" & viewer(0).Id & "/cmdline")
+                 For Each running As Process In viewer
+                     running.Kill()
+                 Next
+                 Assert.Contains(Path.Combine(Application.StartupPath, "BOSAI3.CHM"), commandLine)
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub DataButtonsRefuseBeforeAFileIsMadeOrOpened()
         OnUI(Sub()
                  Dim main As Form1 = Nothing
