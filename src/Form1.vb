@@ -1120,6 +1120,9 @@ nnn1:
             KEY002 = ""
             Dim dlg As Form16 = New Form16
             dlg.ShowDialog()
+            ' Each dialog is disposed once closed: under Mono the finalizer of a form left
+            ' undisposed fails.
+            dlg.Dispose()
         End If
 
         ' Error_000 calls Me.Close, but Load still runs up to this point. Exiting here keeps the
@@ -1217,6 +1220,7 @@ ENT:
 
         Dim form2 As Form2 = New Form2()
         form2.ShowDialog()
+        form2.Dispose()
 
     End Sub
 
@@ -1241,6 +1245,7 @@ ENT:
 
         Dim from3 As Form3 = New Form3()
         from3.ShowDialog()
+        from3.Dispose()
 
     End Sub
 
@@ -1270,6 +1275,7 @@ ENT:
 
         Dim form13 As Form13 = New Form13()
         form13.ShowDialog()
+        form13.Dispose()
 
     End Sub
 
@@ -1292,6 +1298,7 @@ ENT:
 
         Dim form6 As Form6 = New Form6()
         form6.ShowDialog()
+        form6.Dispose()
 
     End Sub
 
@@ -1314,6 +1321,7 @@ ENT:
 
         Dim form7 As Form7 = New Form7()
         form7.ShowDialog()
+        form7.Dispose()
 
     End Sub
 
@@ -1331,6 +1339,7 @@ ENT:
         Dim gopriDialog As GOPRI = New GOPRI()
 
         gopriDialog.ShowDialog()
+        gopriDialog.Dispose()
 
     End Sub
 
@@ -1570,6 +1579,7 @@ ENT:
         Dim gopriDialog As GOPRI = New GOPRI()
 
         gopriDialog.ShowDialog()
+        gopriDialog.Dispose()
     End Sub
 
     '終了
@@ -1724,6 +1734,7 @@ ENT:
 
         Dim from17 As Form17 = New Form17()
         from17.ShowDialog()
+        from17.Dispose()
 
         MFO8 = True
 

@@ -15,6 +15,9 @@ Public Module TestUI
     Private ReadOnly Answers As New Queue(Of Action(Of Form))
     Private ReadOnly Failures As New List(Of String)
     Private LastHandled As Form
+    ' Every form a test made or answered: disposed on this thread after the test, since under Mono
+    ' the finalizer of an undisposed form fails.
+    Private ReadOnly Seen As New List(Of Form)
     Private Ticker As System.Windows.Forms.Timer
 
     Sub New()
@@ -41,9 +44,10 @@ Public Module TestUI
                          Catch ex As Exception
                              failure = ExceptionDispatchInfo.Capture(ex)
                          Finally
-                             For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                             For Each f As Form In Application.OpenForms.Cast(Of Form).Concat(Seen).ToList()
                                  f.Dispose()
                              Next
+                             Seen.Clear()
                              done.Set()
                          End Try
                      End Sub)
@@ -71,6 +75,7 @@ Public Module TestUI
         Next
         If top Is Nothing OrElse top Is LastHandled Then Return
         LastHandled = top
+        Seen.Add(top)
         Dim act As Action(Of Form)
         If Answers.Count > 0 Then
             act = Answers.Dequeue()
@@ -171,6 +176,7 @@ Public Module TestUI
         savefile = Path.Combine(dir, "BOSAIDAT.BSR")
         FFORM1 = "" : NEW1 = 999 : NEWF = 999
         main = New Form1()
+        Seen.Add(main)
         Return dir
     End Function
 
