@@ -273,7 +273,7 @@ Partial Public Class GOPRI
             .DrawString("1/2", FONTMP, Brushes.Black, X8 + LINE2 + LINE3, Y5 - 2)
 
             Y5 = Y5 + 24
-            PTEXT(18) = "＝ 3 × " & PR(47)
+            PTEXT(18) = "＝ " & DAT1 & " × " & PR(79)
             .DrawString(PTEXT(18), FONTAP, Brushes.Black, X8 + LINE1, Y5)
             ' The square-root exponent is placed after the full measured width of the substituted
             ' line.
