@@ -11,6 +11,7 @@ Partial Public Class GOPRI
     Private Sub PrintDocument4_PrintPage(ByVal sender As System.Object, _
         ByVal e As System.Drawing.Printing.PrintPageEventArgs) _
         Handles PrintDocument4.PrintPage
+        Call PrintSetting(e)
         ' PNO is advanced before any frame routine runs, so all of them see this page's value.
         PNO += 1
         Call PrintArea(e.Graphics)

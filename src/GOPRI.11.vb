@@ -14,6 +14,7 @@ Partial Public Class GOPRI
     ''' never set, so it stays False and printing ends after this page.
     ''' </summary>
     Private Sub PrintDocument5_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument5.PrintPage
+        Call PrintSetting(e)
         Dim g As System.Drawing.Graphics '描画する場所を指定
         Dim sz As System.Drawing.SizeF
         ' PNO goes up by one on every PrintPage call, and PageNomber draws it. It therefore counts

@@ -5,6 +5,7 @@ Partial Public Class GOPRI
 	Inherits System.Windows.Forms.Form
 	
     Private Sub PrintDocument11_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument11.PrintPage
+        Call PrintSetting(e)
         PNO = PNO + 1
         Call PrintArea(e.Graphics)
         Call GridLine(e.Graphics)
@@ -130,6 +131,7 @@ Partial Public Class GOPRI
     End Sub
 
     Private Sub PrintDocument24_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument24.PrintPage
+        Call PrintSetting(e)
         PNO = PNO + 1
         Call PrintArea(e.Graphics)
         Call GridLine(e.Graphics)

@@ -6,6 +6,7 @@ Partial Public Class GOPRI
     ''' e.HasMorePages, so the document ends after this one page.
     ''' </summary>
     Private Sub PrintDocument7_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument7.PrintPage
+        Call PrintSetting(e)
         PNO = PNO + 1
         PrintArea(e.Graphics)       '【B4】プリントエリア枠印刷
         GridLine(e.Graphics)    '【U9】方眼出力
@@ -195,6 +196,7 @@ Partial Public Class GOPRI
     ''' Prints the §5 impact-force page. Like PrintDocument7, it prints a single page.
     ''' </summary>
     Private Sub PrintDocument8_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument8.PrintPage
+        Call PrintSetting(e)
         PNO = PNO + 1
         PrintArea(e.Graphics) : GridLine(e.Graphics) : DateTime(e.Graphics) : PageNomber(e.Graphics) : PageFootor(e.Graphics)
 

@@ -14,6 +14,7 @@ Partial Public Class GOPRI
     ''' the impact-force derivation and the legend, all positioned from the Y5 cursor.
     ''' </summary>
     Private Sub PrintDocument12_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument12.PrintPage
+        Call PrintSetting(e)
 
 
         ' PNO goes up by one on every PrintPage event, so each call counts as one page.

@@ -12,6 +12,7 @@ Partial Public Class GOPRI
 #Region "印刷処理"
     '-----土石流整備量算定資料-----
     Private Sub PrintDocument9_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument9.PrintPage
+        Call PrintSetting(e)
         'ページ数を＋１
         PNO += 1
         '印刷範囲（グリッド）
@@ -130,6 +131,7 @@ Partial Public Class GOPRI
 
     '-----土石流整備量の照査-----
     Private Sub PrintDocument10_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument10.PrintPage
+        Call PrintSetting(e)
 
         'ページ数を＋１
         PNO += 1
@@ -339,7 +341,9 @@ Partial Public Class GOPRI
         End Try
     End Sub
     Private Sub CheckBoxA_CheckedChanged_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBoxA.CheckedChanged
-
+        GroupBoxA.Enabled = CheckBoxA.Checked
+        GroupBoxA2.Enabled = CheckBoxA.Checked
+        Call PageSet()
     End Sub
 
     Private Sub ListBox1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListBox1.SelectedIndexChanged

@@ -10,6 +10,7 @@ Partial Public Class GOPRI
     ''' index.
     ''' </summary>
     Private Sub PrintDocument26_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument26.PrintPage
+        Call PrintSetting(e)
 
         PNO = 0
         PrintArea(e.Graphics)

@@ -12,6 +12,7 @@ Partial Public Class GOPRI
     ''' outside the handled cases.
     ''' </summary>
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        Call ToPrinter()
         ' Only page counts 1 to 8 are handled and there is no Else, so any other PageCount(4)
         ' value, including 0, returns without printing or warning. NumericUpDown1.Value is a
         ' Decimal, and each Case matches only its exact whole number. A fractional value, or one

@@ -3,6 +3,7 @@ Partial Public Class GOPRI
 
     '---------------------------------------------------------
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Call ToPrinter()
         ' The first Print call doubles as the printer check. Any exception from it shows the
         ' message and ends the handler before any report page is sent. Only this call is inside
         ' the Try, so failures on later pages are not caught here.
@@ -239,32 +240,7 @@ Partial Public Class GOPRI
     Private Sub PrintDocument1_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         PNO = 1
 
-        ' Format 01 centres text on the x given, 02 right-aligns it to that x, and 03 left-aligns
-        ' it.
-        stringFormat01.Alignment = StringAlignment.Center
-        stringFormat02.Alignment = StringAlignment.Far
-        stringFormat03.Alignment = StringAlignment.Near
-        '----------------------------------
-        FONTST = FontDialog1.Font
-        FONTA = FontDialogA.Font
-        FONTB = FontDialogB.Font
-        FONTC = FontDialogC.Font
-        FONTAP = New Font("MS UI Gothic", 11, FontStyle.Regular)
-        FONTSP = New Font("MS UI Gothic", 14, FontStyle.Regular)
-        FONTMP = New Font("MS UI Gothic", 9, FontStyle.Regular)
-
-        ' 印刷領域サイズの取得
-        XXTOP = e.MarginBounds.Left - 20
-        YYTOP = e.MarginBounds.Top - 20
-        XXWIDTH = e.MarginBounds.Width + 40
-        YYHEIGHT = e.MarginBounds.Height + 40
-
-        PAPERSIZEWIDTH = e.PageSettings.PaperSize.Width
-        PAPERSIZEHEIGHT = e.PageSettings.PaperSize.Height
-        ' Paper width less left margin less margin width is the right margin. For example, 827 -
-        ' 100 - 627 = 100. The bottom margin is found the same way.
-        XXBOTTOM = (e.PageSettings.PaperSize.Width - e.MarginBounds.Left) - e.MarginBounds.Width
-        YYBOTTOM = (e.PageSettings.PaperSize.Height - e.MarginBounds.Top) - e.MarginBounds.Height
+        Call PrintSetting(e)
         Dim GP As Graphics = e.Graphics
         '-------------------------------------------------
         Call PrintArea(e.Graphics)

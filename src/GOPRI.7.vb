@@ -9,6 +9,7 @@ Partial Public Class GOPRI
     '----------------------------------------------------------------
 
     Private Sub PrintDocument23_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument23.PrintPage
+        Call PrintSetting(e)
         '復旧２号（昭和62年総理府建設省令第１６号）
         '
         PNO = PNO + 1               '頁

@@ -9,6 +9,7 @@ Partial Public Class GOPRI
 	Inherits System.Windows.Forms.Form
 	
 	Private Sub PrintDocument2_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument2.PrintPage
+		Call PrintSetting(e)
 		
 		' PNO is counted before the frame routines run, so they all see this page's count.
 		PNO = PNO + 1

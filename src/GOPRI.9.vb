@@ -8,6 +8,7 @@ Partial Public Class GOPRI
     '-----------------------------------------
     'ページ印刷処理**********************************************
     Private Sub PrintDocument3_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument3.PrintPage
+        Call PrintSetting(e)
         Dim stringSize As SizeF
         ' PNO is advanced before the header and footer calls, so they see the count including this
         ' page.

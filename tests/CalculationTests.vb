@@ -3,7 +3,7 @@ Public Class CalculationTests
 
     ' A gravel-type stream of 0.8 km2 with the bend and impact checks and a computed Cd, as Form2
     ' and Form3 save it.
-    Private Shared Function Gravel() As Dictionary(Of Integer, Double)
+    Friend Shared Function Gravel() As Dictionary(Of Integer, Double)
         Return New Dictionary(Of Integer, Double) From {
             {3, 1}, {4, 1}, {5, 3}, {6, 0.8}, {7, 0.5}, {8, 50}, {9, 15}, {10, 12}, {11, 8}, {12, 0.6}, {13, 35},
             {14, 0.1}, {15, 1.8}, {16, 0.1}, {17, 1.9}, {18, 2}, {19, 1}, {20, 10}, {21, 30}, {22, 20}, {23, 1},

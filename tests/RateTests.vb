@@ -2,7 +2,7 @@
 Public Class RateTests
 
     ' Two dams as Form6 saves them: number, m, m', n, b, h, De, B.
-    Private Shared ReadOnly Dams As Double()() = {New Double() {1, 40, 30, 20, 40, 8, 2, 15}, New Double() {2, 30, 25, 15, 30, 6, 1.5, 12}}
+    Friend Shared ReadOnly Dams As Double()() = {New Double() {1, 40, 30, 20, 40, 8, 2, 15}, New Double() {2, 30, 25, 15, 30, 6, 1.5, 12}}
     ' A dam whose volume is exact in binary: L = 1 / (1/16 - 1/32) = 32, V1 = 10 x 1 x 32 / 2 = 160,
     ' V2 = 0, V3 = 32 x 4.375 x 1 = 140, V = 300.
     Private Shared ReadOnly ExactDam As Double() = {1, 32, 32, 16, 10, 1, 1, 4.375}
