@@ -17,12 +17,7 @@ Public Class CalculationTests
         Dim main As Form1 = Nothing
         Dim dir = MainWindow(main)
         NewFileWithBasicData(main, dir, "計算テスト")
-        Dim num = FreeFile()
-        FileOpen(num, savefile, OpenMode.Random)
-        For Each kv In inputs
-            FilePut(num, kv.Value, kv.Key)
-        Next
-        FileClose(num)
+        Store(inputs)
         Dim shown = ""
         Answer(Sub(f)
                    Dim f7 = CType(f, Form7)

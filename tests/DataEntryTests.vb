@@ -24,6 +24,24 @@ Public Class DataEntryTests
             Select(Function(n) CDbl(Record(savefile, n))).ToArray()
     End Function
 
+    ''' <summary>Opens Form3 from Form1, fills it, presses 外部入力 (entering Cd 0.45), then 内部計算
+    ''' when internal, and OK, answering Yes to 入力終了ＯＫ.</summary>
+    Private Shared Sub SaveForm3(main As Form1, internal As Boolean)
+        Answer(Sub(f)
+                   Dim f3 = CType(f, Form3)
+                   Fill(f3)
+                   Press(f3.CheckBox1)
+                   If internal Then
+                       Press(f3.CheckBox2)
+                       Assert.False(f3.CheckBox1.Checked)
+                   End If
+                   f3.Button301.PerformClick()
+               End Sub,
+               Types("0.45"),
+               Says("入力終了ＯＫ", DialogResult.Yes))
+        Press(main.Button102)
+    End Sub
+
     <Fact>
     Public Sub Form2OkSavesTitleAndChoicesAndLoadsThemBack()
         OnUI(Sub()
@@ -61,15 +79,7 @@ Public Class DataEntryTests
                  Dim main As Form1 = Nothing
                  Dim dir = MainWindow(main)
                  NewFileWithBasicData(main, dir, "流域テスト")
-                 Answer(Sub(f)
-                            Dim f3 = CType(f, Form3)
-                            Fill(f3)
-                            Press(f3.CheckBox1)
-                            f3.Button301.PerformClick()
-                        End Sub,
-                        Types("0.45"),
-                        Says("入力終了ＯＫ", DialogResult.Yes))
-                 Press(main.Button102)
+                 SaveForm3(main, False)
                  Assert.Equal(Form3Values, SavedForm3())
                  Assert.Equal({3.0, 1.0, 1.0, 1.0, 0.45}, {5, 19, 25, 35, 53}.Select(Function(n) CDbl(Record(savefile, n))))
 
@@ -89,17 +99,7 @@ Public Class DataEntryTests
                  Dim main As Form1 = Nothing
                  Dim dir = MainWindow(main)
                  NewFileWithBasicData(main, dir, "流域テスト")
-                 Answer(Sub(f)
-                            Dim f3 = CType(f, Form3)
-                            Fill(f3)
-                            Press(f3.CheckBox1)
-                            Press(f3.CheckBox2)
-                            Assert.False(f3.CheckBox1.Checked)
-                            f3.Button301.PerformClick()
-                        End Sub,
-                        Types("0.45"),
-                        Says("入力終了ＯＫ", DialogResult.Yes))
-                 Press(main.Button102)
+                 SaveForm3(main, True)
                  Assert.Equal(Form3Values, SavedForm3())
                  Assert.Equal(2.0, Record(savefile, 35))
              End Sub)

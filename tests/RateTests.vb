@@ -12,17 +12,13 @@ Public Class RateTests
         Dim main As Form1 = Nothing
         Dim dir = MainWindow(main)
         NewFileWithBasicData(main, dir, "整備率テスト")
-        Dim num = FreeFile()
-        FileOpen(num, savefile, OpenMode.Random)
-        FilePut(num, 1.0, 41)
-        FilePut(num, CDbl(dam.Length), 42)
-        FilePut(num, qr, 39)
+        Dim records As New Dictionary(Of Integer, Double) From {{41, 1}, {42, dam.Length}, {39, qr}}
         For I = 0 To dam.Length - 1
             For I1 = 0 To 7
-                FilePut(num, dam(I)(I1), 100 + 8 * I + I1)
+                records(100 + 8 * I + I1) = dam(I)(I1)
             Next
         Next
-        FileClose(num)
+        Store(records)
         Answer(Sub(f)
                    onForm(CType(f, Form13))
                    CType(f, Form13).Button1302.PerformClick()

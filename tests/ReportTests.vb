@@ -14,12 +14,7 @@ Public Class ReportTests
                 inputs(100 + 8 * I + I1) = RateTests.Dams(I)(I1)
             Next
         Next
-        Dim num = FreeFile()
-        FileOpen(num, savefile, OpenMode.Random)
-        For Each kv In inputs
-            FilePut(num, kv.Value, kv.Key)
-        Next
-        FileClose(num)
+        Store(inputs)
         Answer(Sub(f)
                    Dim f7 = CType(f, Form7)
                    f7.Radio701.Checked = True

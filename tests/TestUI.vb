@@ -168,6 +168,16 @@ Public Module TestUI
         End Try
     End Function
 
+    ''' <summary>Writes records into the working save file, as the data forms save them.</summary>
+    Public Sub Store(records As Dictionary(Of Integer, Double))
+        Dim num = FreeFile()
+        FileOpen(num, savefile, OpenMode.Random)
+        For Each kv In records
+            FilePut(num, kv.Value, kv.Key)
+        Next
+        FileClose(num)
+    End Sub
+
     ''' <summary>The main window as Form1_Load leaves it once the licence check has passed: a
     ''' working save file in a folder of its own and no save file chosen yet. Returns the folder.</summary>
     Public Function MainWindow(ByRef main As Form1) As String
