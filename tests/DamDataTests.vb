@@ -4,7 +4,7 @@ Public Class DamDataTests
     Private Shared ReadOnly Dam1 As Double() = {20, 10, 30, 40, 8, 2, 15}
     Private Shared ReadOnly Dam2 As Double() = {25, 12, 35, 30, 6, 1.5, 12}
 
-    Private Shared Sub Enter(f As Form6, judge As RadioButton, ParamArray dams As Double()())
+    Friend Shared Sub Enter(f As Form6, judge As RadioButton, ParamArray dams As Double()())
         judge.Checked = True
         f.NumericUpDown601.Value = dams.Length
         For I = 0 To dams.Length - 1

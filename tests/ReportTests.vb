@@ -2,19 +2,19 @@
 Public Class ReportTests
 
     ''' <summary>The main window on a file with entered data (the gravel stream of the calculation
-    ''' tests, bend and impact checks, two dams) that Form7 and Form13 computed.</summary>
+    ''' tests, bend and impact checks, two dams entered on Form6) that Form7 and Form13 computed.</summary>
     Private Shared Function ComputedFile(Optional bend As Double = 1, Optional impact As Double = 1, Optional dams As Double = 1) As Form1
         Dim main As Form1 = Nothing
         Dim dir = MainWindow(main)
         NewFileWithBasicData(main, dir, "報告テスト")
         Dim inputs = CalculationTests.Gravel()
-        inputs(19) = bend : inputs(25) = impact : inputs(41) = dams : inputs(42) = 2
-        For I = 0 To 1
-            For I1 = 0 To 7
-                inputs(100 + 8 * I + I1) = RateTests.Dams(I)(I1)
-            Next
-        Next
+        inputs(19) = bend : inputs(25) = impact : inputs(41) = 2
         Store(inputs)
+        If dams = 1 Then
+            Answer(Sub(f) DamDataTests.Enter(CType(f, Form6), CType(f, Form6).Radio601,
+                                             RateTests.Dams(0).Skip(1).ToArray(), RateTests.Dams(1).Skip(1).ToArray()))
+            Press(main.Button104)
+        End If
         Answer(Sub(f)
                    Dim f7 = CType(f, Form7)
                    f7.Radio701.Checked = True
@@ -77,6 +77,9 @@ Public Class ReportTests
                             Dim items = CType(f, GOPRI).ListBox1.Items.Cast(Of String)().ToList()
                             Assert.Contains("12:§5. 土石流による衝撃力", items)
                             Assert.Contains("15:2. 土石流整備量（砂防ダム）の照査", items)
+                            ' The dam pages print dam 2's b as entered, and dam 1's rate and judgement against
+                            ' the Qr of Form7: 86,400 / 40,249.2 = 214.7 %.
+                            Assert.Equal({"30.000", "214.7", "OK"}, {PR(108 + 4), PR(600 + 6), PR(600 + 7)})
                             CType(f, GOPRI).Button2.PerformClick()
                         End Sub)
                  Press(main.Button108)
