@@ -168,12 +168,13 @@ Public Module TestUI
         End Try
     End Function
 
-    ''' <summary>Writes records into the working save file, as the data forms save them.</summary>
+    ''' <summary>Writes records into the working save file and D, as the data forms save them.</summary>
     Public Sub Store(records As Dictionary(Of Integer, Double))
         Dim num = FreeFile()
         FileOpen(num, savefile, OpenMode.Random)
         For Each kv In records
             FilePut(num, kv.Value, kv.Key)
+            If kv.Key <= 80 Then D(kv.Key) = kv.Value
         Next
         FileClose(num)
     End Sub
