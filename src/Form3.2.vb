@@ -2,7 +2,6 @@ Partial Public Class Form3
     Inherits System.Windows.Forms.Form
 
     Private Sub Button301_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button301.Click
-        filenum = FreeFile() : FileOpen(filenum, savefile, OpenMode.Random)
         ' With nothing selected, SelectedIndex is -1, so D becomes 0 and is caught by the range
         ' checks further down.
         D(5) = CheckedListBox1.SelectedIndex + 1'選択チェック
@@ -51,6 +50,9 @@ Partial Public Class Form3
         D(32) = TextBox12.Text
         D(33) = TextBox13.Text
         D(34) = TextBox14.Text
+        ' The file is opened only once every entry has been converted: an entry that is no number
+        ' throws above, with nothing open.
+        filenum = FreeFile() : FileOpen(filenum, savefile, OpenMode.Random)
         ' The geology choice must be 1 to 5, which means one of the first five list items.
         If D(5) < 1 Or D(5) > 5 Then
             Msg = MsgBox("地質の選択が未入力です", , "データ入力ミス")

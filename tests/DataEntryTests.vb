@@ -105,8 +105,9 @@ Public Class DataEntryTests
              End Sub)
     End Sub
 
-    ''' <summary>A refused value keeps the form open with the field focused; No to 入力終了ＯＫ
-    ''' clears the boxes. Neither writes.</summary>
+    ''' <summary>An entry that is no number stops OK with an error and leaves the save file closed;
+    ''' a refused value keeps the form open with the field focused; No to 入力終了ＯＫ clears the
+    ''' boxes. None writes.</summary>
     <Fact>
     Public Sub Form3RefusesZeroAreaAndNoWritesNothing()
         OnUI(Sub()
@@ -115,6 +116,8 @@ Public Class DataEntryTests
                  NewFileWithBasicData(main, dir, "流域テスト")
                  Answer(Sub(f)
                             Dim f3 = CType(f, Form3)
+                            Fill(f3, "")
+                            Assert.Throws(Of InvalidCastException)(Sub() f3.Button301.PerformClick())
                             Fill(f3, "0")
                             Press(f3.CheckBox2)
                             f3.Button301.PerformClick()
