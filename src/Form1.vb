@@ -1369,7 +1369,8 @@ ENT:
         Dim mySaveFileDialog As System.Windows.Forms.SaveFileDialog = New System.Windows.Forms.SaveFileDialog
         mySaveFileDialog.Filter = "data files (*.BSR)|*.BSR"
         mySaveFileDialog.RestoreDirectory = True
-        mySaveFileDialog.ShowDialog()
+        ' Cancel writes no file and leaves the flags as they were.
+        If mySaveFileDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
 
         If mySaveFileDialog.FileName <> "" Then
 
@@ -1386,8 +1387,6 @@ ENT:
 
         End If
 
-        ' This runs whether or not a file was chosen. savefile below is reset to the cleared data
-        ' even when the dialog is cancelled.
         FileClose(filenum)
 
         ' savefile is the working copy in the program folder, and FileS later copies it over the
@@ -1432,13 +1431,12 @@ ENT:
     Private Sub MenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem4.Click
 
         OpenFileDialog1.Filter = "ファイル (*.BSR)|*.BSR"
-        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
 
         If OpenFileDialog1.FileName <> "" Then
             Try
                 filenum = FreeFile()
-                filename = OpenFileDialog1.FileName
-                FileOpen(filenum, filename, OpenMode.Random)
+                FileOpen(filenum, OpenFileDialog1.FileName, OpenMode.Random)
                 FileGet(filenum, TITLE, 1)
                 FileGet(filenum, ComName, 2)
 
@@ -1486,6 +1484,8 @@ ENT:
                 MsgBox(DAT1, , "エラー関数")
                 MsgBox("ファイルのオープンに失敗しました。" + vbCrLf + _
                    "データの種類違いかデータ数の不足です。", MsgBoxStyle.Exclamation, Nothing)
+                ' A file that failed to read is not marked as open; Finally still closes it.
+                Exit Sub
             Finally
                 ' Closes whichever number was opened last: the working copy on success, or the
                 ' source file if reading failed.
@@ -1494,8 +1494,8 @@ ENT:
 
         End If
 
-        ' These run even when the dialog was cancelled or the read failed, so NEWF no longer
-        ' equals 999 afterwards.
+        ' Reached only once the file was read, so NEWF no longer equals 999 afterwards.
+        filename = OpenFileDialog1.FileName
         FILE = "OPENPRODUCT"
         FFORM1 = "OLD"
         FFORM2 = "OLD"
@@ -1535,6 +1535,8 @@ ENT:
 
     Private Sub MenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem7.Click
         Call FileA()
+        ' Cancelled before any file was made or opened: the data buttons stay refused.
+        If filename = "" Then Exit Sub
 
         FFORM1 = "OLD"
         NEWF = 9999999

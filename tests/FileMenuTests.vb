@@ -60,11 +60,24 @@ Public Class FileMenuTests
              End Sub)
     End Sub
 
+    ''' <summary>Also once 新規作成, 開く or 名前を付けて保存 is cancelled, and once a file that is no
+    ''' save file fails to open.</summary>
     <Fact>
     Public Sub DataButtonsRefuseBeforeAFileIsMadeOrOpened()
         OnUI(Sub()
                  Dim main As Form1 = Nothing
-                 MainWindow(main)
+                 Dim dir = MainWindow(main)
+                 Dim cancels As Action(Of Form) = Sub(f) AllControls(f).OfType(Of Button)().First(Function(b) b.Text = "Cancel").PerformClick()
+                 Dim bad = Path.Combine(dir, "bad.BSR")
+                 IO.File.WriteAllBytes(bad, {&HFF, &HFF, 0, 0})
+                 Answer(cancels)
+                 main.MenuItem2.PerformClick()
+                 Answer(cancels)
+                 main.MenuItem4.PerformClick()
+                 Answer(Picks(bad), Says("エラー関数"), Says("ファイルのオープンに失敗しました"))
+                 main.MenuItem4.PerformClick()
+                 Answer(cancels)
+                 main.MenuItem7.PerformClick()
                  For Each btn As Button In {main.Button101, main.Button102, main.Button103, main.Button104, main.Button107}
                      Answer(Says("保存ファイルの作成・指定が未入力です"))
                      Press(btn)

@@ -75,6 +75,8 @@ Public Module TestUI
         Next
         If top Is Nothing OrElse top Is LastHandled Then Return
         LastHandled = top
+        ' A dialog kept for reuse (a form's own file dialog) is a new dialog when shown again.
+        AddHandler top.VisibleChanged, Sub() If LastHandled Is top AndAlso Not top.Visible Then LastHandled = Nothing
         Seen.Add(top)
         Dim act As Action(Of Form)
         If Answers.Count > 0 Then
@@ -185,7 +187,7 @@ Public Module TestUI
         Dim dir = Path.Combine(Path.GetTempPath(), "bosai3-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(dir)
         savefile = Path.Combine(dir, "BOSAIDAT.BSR")
-        FFORM1 = "" : NEW1 = 999 : NEWF = 999
+        FFORM1 = "" : NEW1 = 999 : NEWF = 999 : filename = ""
         main = New Form1()
         Seen.Add(main)
         Return dir
