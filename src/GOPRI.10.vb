@@ -91,7 +91,7 @@ Partial Public Class GOPRI
             LINE2 = DSZ.Width
             DSZ = .MeasureString(" 3.6 ", FONTAP)
             LINE3 = DSZ.Width
-            DSZ = .MeasureString(ChrW(&H3000) & "   2）" & ChrW(&H3000) & "水のみのピーク流量 Ｑp（m ", FONTAP)
+            DSZ = .MeasureString(ChrW(&H3000) & "   2）" & ChrW(&H3000) & "水のみのピーク流量：Ｑp（m ", FONTAP)
             LINE4 = DSZ.Width
             .DrawString("3", FONTMP, Brushes.Black, X6 + LINE4, Y5 - 2)
 

@@ -232,6 +232,7 @@ Partial Public Class GOPRI
             ' unaffected by SSCALE.
             fuji = New Bitmap(GRAPPATH)
             .DrawImage(fuji, X1, Y1)
+            fuji.Dispose()
         End With
     End Sub
 

@@ -53,7 +53,7 @@ Partial Public Class GOPRI
             LINE8 = stringSize.Width
             stringSize = .MeasureString("{", FONTSP)
             LINE9 = stringSize.Width
-            stringSize = .MeasureString("・", FONTSP)
+            stringSize = .MeasureString("・", FONTAP)
             LINE10 = stringSize.Width
 
             Y5 = Y5 + 176
@@ -85,7 +85,7 @@ Partial Public Class GOPRI
             .DrawLine(Pens.Black, X8 + J3, Y5 + 16, X8 + J4, Y5 + 16)
             .DrawString("}", FONTSP, Brushes.Black, X8 + J4, Y5 + 6)
             ' Exponents sit at Y5 - 4, above the Y5 + 8 line of the formula body.
-            .DrawString("1/2", FONTAP, Brushes.Black, X8 + J + LINE7 / 2, Y5 - 4, stringFormat01)
+            .DrawString("1/2", FONTMP, Brushes.Black, X8 + J + LINE7 / 2, Y5 - 4, stringFormat01)
             .DrawString("・", FONTAP, Brushes.Black, X8 + J + LINE7, Y5 + 8)
             .DrawString("{", FONTSP, Brushes.Black, X8 + J5 + LINE10, Y5 + 6)
             .DrawString("Ｃ*(σ/ρ-1)", FONTAP, Brushes.Black, X8 + J5 + LINE10 + LINE9, Y5 + 8)
@@ -97,9 +97,9 @@ Partial Public Class GOPRI
             .DrawString("]", FONTSP, Brushes.Black, X8 + J7 - LINE9, Y5 + 6)
             .DrawString("-1", FONTAP, Brushes.Black, X8 + J7, Y5 + 8)
             .DrawString("}", FONTSP, Brushes.Black, X8 + J7 + LINE5, Y5 + 6)
-            .DrawString("3/2", FONTAP, Brushes.Black, X8 + J1 + LINE7 / 2, Y5 - 4, stringFormat01)
+            .DrawString("3/2", FONTMP, Brushes.Black, X8 + J1 + LINE7 / 2, Y5 - 4, stringFormat01)
             .DrawString(("・dm"), FONTAP, Brushes.Black, X8 + J8, Y5 + 8)
-            .DrawString("3/2", FONTAP, Brushes.Black, X8 + J2 + LINE7 / 2, Y5 - 4, stringFormat01)
+            .DrawString("3/2", FONTMP, Brushes.Black, X8 + J2 + LINE7 / 2, Y5 - 4, stringFormat01)
             .DrawString("・B", FONTAP, Brushes.Black, X8 + J2 + LINE7, Y5 + 8)
             .DrawString(" ----(2・1)", FONTAP, Brushes.Black, X8 + J2 + LINE7 + LINE6, Y5 + 8)
             Y5 = Y5 + 48

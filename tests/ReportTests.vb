@@ -112,6 +112,26 @@ Public Class ReportTests
              End Sub)
     End Sub
 
+    ''' <summary>Formula (2・1) on page 2 (drawn from X8 = 164, Y5 = 276) raises its 1/2 exponent in
+    ''' the small 9-point font its gap was measured in: its ink is no taller than that text's.</summary>
+    <Fact>
+    Public Sub FormulaExponentIsDrawnInTheSmallFont()
+        OnUI(Sub()
+                 Dim main = ComputedFile()
+                 Answer(Sub(f)
+                            Dim g = CType(f, GOPRI)
+                            Dim page = Render(g.PrintDocument3)
+                            Dim small As New Printing.PrintDocument()
+                            AddHandler small.PrintPage, Sub(sender, e) e.Graphics.DrawString("1/2", New Font("MS UI Gothic", 9), Brushes.Black, 10, 10)
+                            Dim inkRows = Function(img As Bitmap, area As Rectangle) Enumerable.Range(area.Top, area.Height).Count(
+                                Function(r) Enumerable.Range(area.Left, area.Width).Any(Function(c) img.GetPixel(c, r).GetBrightness() < 0.5))
+                            Assert.InRange(inkRows(page, New Rectangle(164 + J, 268, LINE7, 18)), 1, inkRows(Render(small), New Rectangle(0, 0, 60, 60)))
+                            g.Button2.PerformClick()
+                        End Sub)
+                 Press(main.Button108)
+             End Sub)
+    End Sub
+
     ''' <summary>On page 1 (A4, 1-inch margins: the frame runs from 80 to 747 across and 80 to 1089
     ''' down) the date, page number and footer are drawn at the corners their groups choose, and
     ''' the frame only while 枠線 is on.</summary>
