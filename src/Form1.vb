@@ -1529,6 +1529,8 @@ ENT:
     End Sub
 
     Private Sub MenuItem6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem6.Click
+        ' Before a file is made or opened there is none to overwrite, as the data buttons say.
+        If NEWF = 999 Then MsgBox("保存ファイルの作成・指定が未入力です", MsgBoxStyle.Exclamation, "保存ファイル作成・指定") : Exit Sub
         Call FileS()
         NEWF = 9999
     End Sub

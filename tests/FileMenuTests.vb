@@ -60,8 +60,8 @@ Public Class FileMenuTests
              End Sub)
     End Sub
 
-    ''' <summary>Also once 新規作成, 開く or 名前を付けて保存 is cancelled, and once a file that is no
-    ''' save file fails to open.</summary>
+    ''' <summary>Also once 新規作成, 開く or 名前を付けて保存 is cancelled, once a file that is no save
+    ''' file fails to open, and for 上書き保存.</summary>
     <Fact>
     Public Sub DataButtonsRefuseBeforeAFileIsMadeOrOpened()
         OnUI(Sub()
@@ -78,6 +78,8 @@ Public Class FileMenuTests
                  main.MenuItem4.PerformClick()
                  Answer(cancels)
                  main.MenuItem7.PerformClick()
+                 Answer(Says("保存ファイルの作成・指定が未入力です"))
+                 main.MenuItem6.PerformClick()
                  For Each btn As Button In {main.Button101, main.Button102, main.Button103, main.Button104, main.Button107}
                      Answer(Says("保存ファイルの作成・指定が未入力です"))
                      Press(btn)
