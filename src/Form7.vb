@@ -67,8 +67,8 @@ Public Class Form7
     End Sub
 
     ''' <summary>
-    ''' The formulas that the report pages print (GOPRI.9 to GOPRI.15), on D. Angles are degrees and
-    ''' g = 9.8. Results of a branch not taken are 0.
+    ''' The formulas that the report pages print (GOPRI.Occurrence to GOPRI.BoulderImpact), on D.
+    ''' Angles are degrees and g = 9.8. Results of a branch not taken are 0.
     ''' </summary>
     Private Sub Calculate()
         Const G As Double = 9.8
