@@ -31,10 +31,10 @@ Partial Public Class GOPRI
         DateTime(e.Graphics)
 
         '   頁数のﾌﾟﾘﾝﾄ
-        PageNomber(e.Graphics)
+        PageNumber(e.Graphics)
 
         '   頁のﾌｯﾀｰのﾌﾟﾘﾝﾄ
-        PageFootor(e.Graphics)
+        PageFooter(e.Graphics)
 
         With e.Graphics
             '   頁数のﾌﾟﾘﾝﾄ

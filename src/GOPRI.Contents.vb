@@ -17,8 +17,8 @@ Partial Public Class GOPRI
 
         GridLine(e.Graphics)      'グリッド 
         DateTime(e.Graphics)      '日付時間
-        PageNomber(e.Graphics)    'ページ番号 
-        PageFootor(e.Graphics)    'ページフッダー
+        PageNumber(e.Graphics)    'ページ番号 
+        PageFooter(e.Graphics)    'ページフッダー
 
         With e.Graphics
             ' Str puts a leading blank before a non-negative number, so the value starts one space

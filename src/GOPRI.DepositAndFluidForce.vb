@@ -11,8 +11,8 @@ Partial Public Class GOPRI
         PrintArea(e.Graphics)       '【B4】プリントエリア枠印刷
         GridLine(e.Graphics)    '【U9】方眼出力
         DateTime(e.Graphics)        '【B5】作成日時
-        PageNomber(e.Graphics)      '【B6】頁番印刷
-        PageFootor(e.Graphics)  '【B8】BOSAI-3
+        PageNumber(e.Graphics)      '【B6】頁番印刷
+        PageFooter(e.Graphics)  '【B8】BOSAI-3
 
         Dim g As Graphics = e.Graphics
 
@@ -198,7 +198,7 @@ Partial Public Class GOPRI
     Private Sub PrintDocument8_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument8.PrintPage
         Call PrintSetting(e)
         PNO = PNO + 1
-        PrintArea(e.Graphics) : GridLine(e.Graphics) : DateTime(e.Graphics) : PageNomber(e.Graphics) : PageFootor(e.Graphics)
+        PrintArea(e.Graphics) : GridLine(e.Graphics) : DateTime(e.Graphics) : PageNumber(e.Graphics) : PageFooter(e.Graphics)
 
         Dim g As Graphics = e.Graphics
         g.DrawString(Str(BPNON), FONTAP, Brushes.Black, 20.0F, 1100.0F)

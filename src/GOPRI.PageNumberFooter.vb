@@ -10,7 +10,7 @@ Partial Public Class GOPRI
     ''' Draws BPNON (with BPNOM for the "XX/TT" style) at the chosen corner, only when CheckBoxB is
     ''' checked.
     ''' </summary>
-    Private Sub PageNomber(ByVal PN As Graphics)          ' ページナンバ印刷
+    Private Sub PageNumber(ByVal PN As Graphics)          ' ページナンバ印刷
         Dim PNON As String
         ' Each position uses its own pair of slots, and only one pair is filled per call.
         Dim CPB(9) As Integer
@@ -163,8 +163,8 @@ Partial Public Class GOPRI
     ''' Draws the text of TextBoxC below YYTOP + YYHEIGHT at the center, right or left, only when
     ''' CheckBoxC is checked.
     ''' </summary>
-    Private Sub PageFootor(ByVal PF As Graphics)
-        ' As in PageNomber, each position has its own pair of slots.
+    Private Sub PageFooter(ByVal PF As Graphics)
+        ' As in PageNumber, each position has its own pair of slots.
         Dim CPC(9) As Integer
 
         With PF

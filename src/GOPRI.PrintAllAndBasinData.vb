@@ -247,8 +247,8 @@ Partial Public Class GOPRI
         Call PrintArea(e.Graphics)
         Call GridLine(e.Graphics)
         Call DateTime(e.Graphics)
-        Call PageNomber(e.Graphics)
-        Call PageFootor(e.Graphics)
+        Call PageNumber(e.Graphics)
+        Call PageFooter(e.Graphics)
         ' The page number BPNON is drawn near the foot of the page.
         GP.DrawString(Str(BPNON), FONTAP, Brushes.Black, 20, 1100)
         '----------------------------------------------------------------

@@ -21,7 +21,7 @@ Partial Public Class GOPRI
 
     ''' <summary>
     ''' Draws the date of DateTimePickerA in the ComboBoxA1 format at the ComboBoxA2 corner, only
-    ''' when CheckBoxA is checked; placed like the page number of PageNomber.
+    ''' when CheckBoxA is checked; placed like the page number of PageNumber.
     ''' </summary>
     Private Sub DateTime(ByVal DT As Graphics)          ' 日付印刷
         If CheckBoxAS.Checked Then

@@ -22,10 +22,10 @@ Partial Public Class GOPRI
         'データ出力日時
         DateTime(e.Graphics)
         'ページ番号（連番）
-        PageNomber(e.Graphics)
+        PageNumber(e.Graphics)
         'ページ番号 (河川名ー節略名ー元、次ー通しページ番号)
         '流域名ー節略名ー数字（00)：最終頁の総ページ
-        PageFootor(e.Graphics)
+        PageFooter(e.Graphics)
 
         With e.Graphics
 
@@ -142,10 +142,10 @@ Partial Public Class GOPRI
         'データ出力日時
         DateTime(e.Graphics)
         'ページ番号（連番）
-        PageNomber(e.Graphics)
+        PageNumber(e.Graphics)
         'ページ番号 (河川名ー節略名ー元、次ー通しページ番号)
         '流域名ー節略名ー数字（00)：最終頁の総ページ
-        PageFootor(e.Graphics)
+        PageFooter(e.Graphics)
 
         With e.Graphics
 

@@ -16,15 +16,15 @@ Partial Public Class GOPRI
         PrintArea(e.Graphics)       '頁設定
         GridLine(e.Graphics)        '罫線
         DateTime(e.Graphics)        '日付
-        PageNomber(e.Graphics)      '頁数
-        PageFootor(e.Graphics)      '　　文末
+        PageNumber(e.Graphics)      '頁数
+        PageFooter(e.Graphics)      '　　文末
         '=================moto ===============================
         Dim myGraphic As System.Drawing.Graphics = e.Graphics
         PrintArea(e.Graphics)       '頁設定
         GridLine(e.Graphics)        '罫線
         DateTime(e.Graphics)        '日付
-        PageNomber(e.Graphics)      '頁数
-        PageFootor(e.Graphics)      '　　文末
+        PageNumber(e.Graphics)      '頁数
+        PageFooter(e.Graphics)      '　　文末
         '**************************************
         myGraphic.DrawString(Str(BPNON), FONTAP, Brushes.Black, 20, 1100)   '頁数
 

@@ -17,14 +17,14 @@ Partial Public Class GOPRI
         Call PrintSetting(e)
         Dim g As System.Drawing.Graphics '描画する場所を指定
         Dim sz As System.Drawing.SizeF
-        ' PNO goes up by one on every PrintPage call, and PageNomber draws it. It therefore counts
+        ' PNO goes up by one on every PrintPage call, and PageNumber draws it. It therefore counts
         ' pages actually printed.
         PNO = PNO + 1
         Call PrintArea(e.Graphics)
         Call GridLine(e.Graphics)
         Call DateTime(e.Graphics)
-        Call PageNomber(e.Graphics)
-        Call PageFootor(e.Graphics)
+        Call PageNumber(e.Graphics)
+        Call PageFooter(e.Graphics)
         g = e.Graphics
         g.DrawString(Str(BPNON), FONTAP, Brushes.Black, 20, 1100)  '保存した時のページ数
 

@@ -14,8 +14,8 @@ Partial Public Class GOPRI
         PrintArea(e.Graphics)                               '印刷外枠
         GridLine(e.Graphics)                                '印刷二重枠内部
         DateTime(e.Graphics)                                '印刷日付
-        PageNomber(e.Graphics)                              '頁数印刷
-        PageFootor(e.Graphics)                              '頁フッタ印刷
+        PageNumber(e.Graphics)                              '頁数印刷
+        PageFooter(e.Graphics)                              '頁フッタ印刷
         With e.Graphics
             ' Drawn at a fixed spot near the bottom left of the page; Str gives non-negative
             ' numbers a leading blank.
@@ -106,8 +106,8 @@ Partial Public Class GOPRI
         PrintArea(e.Graphics)                               '印刷外枠
         GridLine(e.Graphics)                                '印刷二重枠内部
         DateTime(e.Graphics)                                '印刷日付
-        PageNomber(e.Graphics)                              '頁数印刷
-        PageFootor(e.Graphics)                              '頁フッタ印刷
+        PageNumber(e.Graphics)                              '頁数印刷
+        PageFooter(e.Graphics)                              '頁フッタ印刷
 
         With e.Graphics
             .DrawString(Str(BPNON), FONTAP, Brushes.Black, 20, 1100)
