@@ -1208,9 +1208,8 @@ ENT:
         ' check.
         If NEWF = 999 Then
             Msg = MsgBox("保存ファイルの作成・指定が未入力です", MsgBoxStyle.Exclamation, "保存ファイル作成・指定")
-            ' A box with only the exclamation style shows just OK, which returns 1, so the handler
-            ' always stops here.
-            If Msg = 1 Then
+            ' A box with only the exclamation style shows just OK, so the handler always stops here.
+            If Msg = MsgBoxResult.Ok Then
                 Exit Sub
             End If
         End If
@@ -1227,7 +1226,7 @@ ENT:
     Private Sub Button102_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button102.Click
         If NEWF = 999 Then
             Msg = MsgBox("保存ファイルの作成・指定が未入力です", MsgBoxStyle.Exclamation, "保存ファイル作成・指定")
-            If Msg = 1 Then
+            If Msg = MsgBoxResult.Ok Then
                 Exit Sub
             End If
         End If
@@ -1235,7 +1234,7 @@ ENT:
         ' sets 9999.
         If NEW2 = 999 Then
             Msg = MsgBox("基本データが未入力です", MsgBoxStyle.Exclamation, "データ入力不足")
-            If Msg = 1 Then
+            If Msg = MsgBoxResult.Ok Then
                 Exit Sub
             End If
         End If
@@ -1252,20 +1251,20 @@ ENT:
     Private Sub Button103_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button103.Click
         If NEWF = 999 Then
             Msg = MsgBox("保存ファイルの作成・指定が未入力です", MsgBoxStyle.Exclamation, "保存ファイル作成・指定")
-            If Msg = 1 Then
+            If Msg = MsgBoxResult.Ok Then
                 Exit Sub
             End If
         End If
         If NEW2 = 999 Then
             Msg = MsgBox("基本データが未入力です", MsgBoxStyle.Exclamation, "データ入力不足")
-            If Msg = 1 Then
+            If Msg = MsgBoxResult.Ok Then
                 Exit Sub
             End If
         End If
         ' D(41) = 2 blocks this form with the not-selected message.
         If D(41) = 2 Then
             Msg = MsgBox("土砂整備率・判定の選択がされていません", MsgBoxStyle.Exclamation, "土砂整備率・判定の選択")
-            If Msg = 1 Then
+            If Msg = MsgBoxResult.Ok Then
                 Exit Sub
             End If
         End If
@@ -1282,13 +1281,13 @@ ENT:
     Private Sub Button104_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button104.Click
         If NEWF = 999 Then
             Msg = MsgBox("保存ファイルの作成・指定が未入力です", MsgBoxStyle.Exclamation, "保存ファイル作成・指定")
-            If Msg = 1 Then
+            If Msg = MsgBoxResult.Ok Then
                 Exit Sub
             End If
         End If
         If NEW2 = 999 Then
             Msg = MsgBox("基本データが未入力です", MsgBoxStyle.Exclamation, "データ入力不足")
-            If Msg = 1 Then
+            If Msg = MsgBoxResult.Ok Then
                 Exit Sub
             End If
         End If
@@ -1305,13 +1304,13 @@ ENT:
     Private Sub Button107_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button107.Click
         If NEWF = 999 Then
             Msg = MsgBox("保存ファイルの作成・指定が未入力です", MsgBoxStyle.Exclamation, "保存ファイル作成・指定")
-            If Msg = 1 Then
+            If Msg = MsgBoxResult.Ok Then
                 Exit Sub
             End If
         End If
         If NEW2 = 999 Then
             Msg = MsgBox("基本データが未入力です", MsgBoxStyle.Exclamation, "データ入力不足")
-            If Msg = 1 Then
+            If Msg = MsgBoxResult.Ok Then
                 Exit Sub
             End If
         End If
@@ -1329,7 +1328,7 @@ ENT:
     Private Sub Button108_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button108.Click
         If NEWF = 999 Then
             Msg = MsgBox("印刷データがありません", MsgBoxStyle.Exclamation, "印刷データのファイルを指定")
-            If Msg = 1 Then
+            If Msg = MsgBoxResult.Ok Then
                 Exit Sub
             End If
         End If
@@ -1572,7 +1571,7 @@ ENT:
     Private Sub MenuItem12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem12.Click
         If NEWF = 999 Then
             Msg = MsgBox("印刷データがありません", MsgBoxStyle.Exclamation, "印刷データのファイルを指定")
-            If Msg = 1 Then
+            If Msg = MsgBoxResult.Ok Then
                 Exit Sub
             End If
         End If
@@ -1596,11 +1595,11 @@ ENT:
 
         Msg = MsgBox("終了時上書き保存しますか" & vbNewLine & filename, MsgBoxStyle.YesNoCancel + MsgBoxStyle.Question, "終了時ファイル保存の確認")
 
-        ' 6 is Yes, which saves and then ends, and 2 is Cancel, which stays. No ends without
-        ' saving. End stops the process at once without running FormClosing handlers.
-        If Msg = 6 Then
+        ' Yes saves and then ends, and Cancel stays. No ends without saving. End stops the
+        ' process at once without running FormClosing handlers.
+        If Msg = MsgBoxResult.Yes Then
             Call FileS()
-        ElseIf Msg = 2 Then
+        ElseIf Msg = MsgBoxResult.Cancel Then
             Exit Sub
         End If
         End
@@ -1619,8 +1618,7 @@ ENT:
     Private Sub FileS()
         '上書き保存
         Msg = MsgBox("上書き保存しますか" & vbNewLine & filename, MsgBoxStyle.OkCancel + MsgBoxStyle.Question, "上書き保存の確認")
-        ' 2 is Cancel.
-        If Msg = 2 Then
+        If Msg = MsgBoxResult.Cancel Then
             Exit Sub
         End If
         ' Overwrite-save copies the working file over the current file name, so the data must

@@ -97,8 +97,8 @@ JUMPSET12:
     Private Sub Button202_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button202.Click
 
         Msg = MsgBox("データ再入力", MsgBoxStyle.YesNo, "データ入力")
-        ' 7 is the No answer: the dialog closes without clearing the entries.
-        If Msg = 7 Then
+        ' No closes the dialog without clearing the entries.
+        If Msg = MsgBoxResult.No Then
             Close()
             Exit Sub
         End If

@@ -6,8 +6,8 @@ Partial Public Class GOPRI
     Private Sub Button6_Click_1(sender As Object, e As EventArgs) Handles Button6.Click
 
         Msg = MsgBox("枠線有り", MsgBoxStyle.YesNo, "枠線の有無")
-        ' 6 is MsgBoxResult.Yes; any other answer stores 2.
-        If Msg = 6 Then
+        ' Any other answer stores 2.
+        If Msg = MsgBoxResult.Yes Then
             WAKUSEN = 1
         Else
             WAKUSEN = 2
