@@ -57,9 +57,9 @@ Partial Public Class Form3
         ' Stored values count from 1 and list indices from 0, so a stored 3 selects the third
         ' item. A stored 0 gives -1, which clears the selection, and a value past the last item
         ' throws ArgumentOutOfRangeException.
-        I1 = CInt(D(5) - 1)  '<= CAR NUMBER
-        I2 = CInt(D(19) - 1)  '<= MECH TYPE
-        I3 = CInt(D(25) - 1)  '<= GEAR COMBI
+        I1 = D(5) - 1  '<= 地質
+        I2 = D(19) - 1  '<= 土石流の流下屈曲度の照査
+        I3 = D(25) - 1  '<= 土石流礫衝突
         CheckedListBox1.SelectedIndex = I1
         CheckedListBox2.SelectedIndex = I2
         CheckedListBox3.SelectedIndex = I3

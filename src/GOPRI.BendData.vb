@@ -132,7 +132,7 @@ S1400:
             .DrawString("Ｅc", FONTAP, Brushes.Black, (VIEWX(3) + VIEWX(4)) / 2, Y5 + Y2 * 11, stringFormat01) '記号
 			' Offset of the superscript from the unit's midpoint, measured once from BSE2 and
 			' reused for every unit row below.
-			LINE1 = CInt(.MeasureString(BSE2, FONTAP).Width / 2 - 4)
+			LINE1 = .MeasureString(BSE2, FONTAP).Width / 2 - 4
             .DrawString(BSE2, FONTAP, Brushes.Black, (VIEWX(4) + VIEWX(5)) / 2, Y5 + Y2 * 11, stringFormat01) '単位
             ' The exponent is drawn in FONTMP, 4 units above the unit line.
             .DrawString("2", FONTMP, Brushes.Black, (VIEWX(4) + VIEWX(5)) / 2 + LINE1, Y5 + Y2 * 11 - 4)

@@ -35,7 +35,7 @@ Partial Public Class GOPRI
                         ' Same as the top-right case: y sits two line heights of the bare number
                         ' above YYTOP, then 10 units down, plus the offset. With YYTOP 100 and a
                         ' 20-unit line height: 100 - 40 + 10 = 70.
-                        CPB(1) = CInt((YYTOP - .MeasureString(BPNON, FONTB).Height * 2) + 10 + BYYY)
+                        CPB(1) = (YYTOP - .MeasureString(BPNON, FONTB).Height * 2) + 10 + BYYY
                         ' PNON starts empty, so a style text that matches no case prints no
                         ' number, yet the underline or frame is still drawn with zero width.
                         Select Case ComboBoxB1.Text   'スタイルの選択
@@ -63,7 +63,7 @@ Partial Public Class GOPRI
 
                     Case "右上"
                         CPB(2) = (PAPERSIZEWIDTH - XXBOTTOM) + BXXX
-                        CPB(3) = CInt(YYTOP - .MeasureString(BPNON, FONTB).Height * 2 + 10 + BYYY)
+                        CPB(3) = YYTOP - .MeasureString(BPNON, FONTB).Height * 2 + 10 + BYYY
                         Select Case ComboBoxB1.Text   'スタイルの選択
                             Case ""
                                 PNON = "No. " & BPNON
@@ -85,7 +85,7 @@ Partial Public Class GOPRI
 
                     Case "左上"
                         CPB(4) = XXTOP + BXXX
-                        CPB(5) = CInt((YYTOP - .MeasureString(BPNON, FONTB).Height * 2) + 10 + BYYY)
+                        CPB(5) = (YYTOP - .MeasureString(BPNON, FONTB).Height * 2) + 10 + BYYY
 
                         Select Case ComboBoxB1.Text  'スタイルの選択
                             Case ""
@@ -113,7 +113,7 @@ Partial Public Class GOPRI
                         ' This mirrors the top placement: two line heights below YYTOP + YYHEIGHT,
                         ' less 10. With YYTOP 100, YYHEIGHT 900 and a 20-unit line: 1000 + 40 - 10
                         ' = 1030.
-                        CPB(7) = CInt((YYTOP + YYHEIGHT) + .MeasureString(BPNON, FONTB).Height * 2 - 10 + BYYY)
+                        CPB(7) = (YYTOP + YYHEIGHT) + .MeasureString(BPNON, FONTB).Height * 2 - 10 + BYYY
                         Select Case ComboBoxB1.Text   'スタイルの選択
                             Case ""
                                 PNON = "No. " & BPNON
@@ -134,7 +134,7 @@ Partial Public Class GOPRI
                         End If
                     Case "左下"
                         CPB(8) = XXTOP + BXXX
-                        CPB(9) = CInt((YYTOP + YYHEIGHT) + .MeasureString(BPNON, FONTB).Height * 2 - 10 + BYYY)
+                        CPB(9) = (YYTOP + YYHEIGHT) + .MeasureString(BPNON, FONTB).Height * 2 - 10 + BYYY
                         Select Case ComboBoxB1.Text   'スタイルの選択
                             Case ""
                                 PNON = "No. " & BPNON
@@ -185,7 +185,7 @@ Partial Public Class GOPRI
                     Case "" ' 中央
                         ' "/" is floating-point division and CInt rounds half to even, so an odd
                         ' width such as 827 gives 413.5 and then 414.
-                        CPC(0) = CInt((PAPERSIZEWIDTH / 2) + CXXX)
+                        CPC(0) = (PAPERSIZEWIDTH / 2) + CXXX
                         ' The footer's top edge sits 10 units below YYTOP + YYHEIGHT, shifted by
                         ' the offset.
                         CPC(1) = (YYTOP + YYHEIGHT) + 10 + CYYY
@@ -217,7 +217,7 @@ Partial Public Class GOPRI
                         End If
 
                     Case "中央"
-                        CPC(4) = CInt((PAPERSIZEWIDTH / 2) + CXXX)
+                        CPC(4) = (PAPERSIZEWIDTH / 2) + CXXX
                         CPC(5) = (YYTOP + YYHEIGHT) + 10 + CYYY
 
                         .DrawString(FMGONFU, FONTC, Brushes.Black, CPC(4), CPC(5), stringFormat01)
