@@ -1242,9 +1242,9 @@ ENT:
         FFORM1 = "OLD"
         Me.DialogResult = DialogResult.OK
 
-        Dim from3 As Form3 = New Form3()
-        from3.ShowDialog()
-        from3.Dispose()
+        Dim form3 As Form3 = New Form3()
+        form3.ShowDialog()
+        form3.Dispose()
 
     End Sub
 
@@ -1734,9 +1734,9 @@ ENT:
     'BOSAIの詳細
     Private Sub MenuItem17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem17.Click
 
-        Dim from17 As Form17 = New Form17()
-        from17.ShowDialog()
-        from17.Dispose()
+        Dim form17 As Form17 = New Form17()
+        form17.ShowDialog()
+        form17.Dispose()
 
         MFO8 = True
 
@@ -1747,7 +1747,6 @@ ENT:
 
         HELPPATH = System.IO.Path.Combine(System.Windows.Forms.Application.StartupPath(), "BOSAI3.CHM")
 
-        Dim Start As Process
         Dim Info As ProcessStartInfo
         Info = New ProcessStartInfo()
         ' The desktop's opener (xdg-open) opens the .CHM with its associated viewer: Mono cannot
@@ -1755,7 +1754,7 @@ ENT:
         Info.FileName = "xdg-open"
         Info.Arguments = """" & HELPPATH & """"
         Info.UseShellExecute = False
-        Start = Process.Start(Info)
+        Process.Start(Info)
 
     End Sub
 

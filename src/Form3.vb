@@ -32,12 +32,10 @@ Partial Public Class Form3
     Private Sub Form3_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         filenum = FreeFile()
         FileOpen(filenum, savefile, OpenMode.Random)
-        Dim f2 As Form2
         ' The file is read only when FFORM3 is OLD or FFORM2 is not OLD. Otherwise the boxes are
         ' cleared and the form opens empty.
         If FFORM3 = "OLD" Then
         Else
-            f2 = New Form2
             If FFORM2 = "OLD" Then
                 TextBoxCLS()
                 FileClose(filenum)

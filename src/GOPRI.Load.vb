@@ -155,9 +155,9 @@ Partial Public Class GOPRI
             J = J + 8
         Next I
         'PR文字列
-        PTEXT(1) = Format(Tan(D(13) * 3.141592653589793 / 180), "##0.000")
-        PTEXT(2) = Format(Tan(D(9) * 3.141592653589793 / 180), "##0.000")
-        PTEXT(3) = Format(Sin(D(9) * 3.141592653589793 / 180), "##0.000")
+        PTEXT(1) = Format(Tan(D(13) * PI / 180), "##0.000")
+        PTEXT(2) = Format(Tan(D(9) * PI / 180), "##0.000")
+        PTEXT(3) = Format(Sin(D(9) * PI / 180), "##0.000")
 
         '単位の書き込み
         If D(3) = 1 Then

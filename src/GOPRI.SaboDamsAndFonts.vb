@@ -348,10 +348,9 @@ Partial Public Class GOPRI
 
     Private Sub ListBox1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListBox1.SelectedIndexChanged
 
-        Dim buffer As Object = ListBox1.SelectedItem
         ' List items must start with the page number in their first two characters, so "07 …"
         ' gives 7. Setting Value outside the NumericUpDown's Minimum and Maximum throws.
-        NumericUpDown1.Value = Val(Strings.Left(buffer, 2))
+        NumericUpDown1.Value = Val(Strings.Left(ListBox1.SelectedItem, 2))
         Call PageSet()
     End Sub
 #End Region

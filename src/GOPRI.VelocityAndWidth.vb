@@ -8,9 +8,9 @@ Partial Public Class GOPRI
     ''' </summary>
     Private Sub PrintDocument6_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument6.PrintPage
         Call PrintSetting(e)
-        ' Advanced before the frame helpers run, so any helper that reads Module1.PNO sees this
+        ' Advanced before the frame helpers run, so any helper that reads PNO sees this
         ' page's number.
-        Module1.PNO = Module1.PNO + 1
+        PNO = PNO + 1
         PrintArea(e.Graphics)                               '印刷外枠
         GridLine(e.Graphics)                                '印刷二重枠内部
         DateTime(e.Graphics)                                '印刷日付
@@ -102,7 +102,7 @@ Partial Public Class GOPRI
     ''' </summary>
     Private Sub PrintDocument27_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument27.PrintPage
         Call PrintSetting(e)
-        Module1.PNO = Module1.PNO + 1
+        PNO = PNO + 1
         PrintArea(e.Graphics)                               '印刷外枠
         GridLine(e.Graphics)                                '印刷二重枠内部
         DateTime(e.Graphics)                                '印刷日付
