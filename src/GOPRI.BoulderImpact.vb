@@ -5,10 +5,6 @@ Imports System.Runtime.InteropServices.Marshal
 Partial Public Class GOPRI
     Inherits System.Windows.Forms.Form
 
-#Region " Windows フォーム デザイナで生成されたコード "
-
-#End Region
-
     ''' <summary>
     ''' Draws one report page. The shared frame, grid, date, page number and footer go first, then
     ''' the impact-force derivation and the legend, all positioned from the Y5 cursor.

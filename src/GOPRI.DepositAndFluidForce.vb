@@ -8,11 +8,11 @@ Partial Public Class GOPRI
     Private Sub PrintDocument7_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument7.PrintPage
         Call PrintSetting(e)
         PNO = PNO + 1
-        PrintArea(e.Graphics)       '【B4】プリントエリア枠印刷
-        GridLine(e.Graphics)    '【U9】方眼出力
-        DateTime(e.Graphics)        '【B5】作成日時
-        PageNumber(e.Graphics)      '【B6】頁番印刷
-        PageFooter(e.Graphics)  '【B8】BOSAI-3
+        PrintArea(e.Graphics)       'プリントエリア枠印刷
+        GridLine(e.Graphics)    '方眼出力
+        DateTime(e.Graphics)        '作成日時
+        PageNumber(e.Graphics)      '頁番印刷
+        PageFooter(e.Graphics)  'BOSAI-3
 
         Dim g As Graphics = e.Graphics
 

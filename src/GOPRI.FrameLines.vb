@@ -3,7 +3,7 @@ Imports System.Data.SqlClient
 Partial Public Class GOPRI
     Inherits System.Windows.Forms.Form
 
-    Private Sub Button6_Click_1(sender As Object, e As EventArgs) Handles Button6.Click
+    Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
 
         Msg = MsgBox("枠線有り", MsgBoxStyle.YesNo, "枠線の有無")
         ' Any other answer stores 2.

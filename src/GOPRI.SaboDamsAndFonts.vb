@@ -1,14 +1,6 @@
 Partial Public Class GOPRI
     Inherits System.Windows.Forms.Form
 
-#Region "フィールド定義"
-    '----- Printer関連-----
-    ' - 最終頁のページ番号 -
-    '----- 文字列配置Rimfomat設定 -----
-    '----- FONTの定義 -----
-
-#End Region
-
 #Region "印刷処理"
     '-----土石流整備量算定資料-----
     Private Sub PrintDocument9_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument9.PrintPage
@@ -340,7 +332,7 @@ Partial Public Class GOPRI
             MessageBox.Show(ex.Message)
         End Try
     End Sub
-    Private Sub CheckBoxA_CheckedChanged_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBoxA.CheckedChanged
+    Private Sub CheckBoxA_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBoxA.CheckedChanged
         GroupBoxA.Enabled = CheckBoxA.Checked
         GroupBoxA2.Enabled = CheckBoxA.Checked
         Call PageSet()
@@ -352,12 +344,6 @@ Partial Public Class GOPRI
         ' gives 7. Setting Value outside the NumericUpDown's Minimum and Maximum throws.
         NumericUpDown1.Value = Val(Strings.Left(ListBox1.SelectedItem, 2))
         Call PageSet()
-    End Sub
-#End Region
-
-#Region "印刷範囲"
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-
     End Sub
 #End Region
 End Class

@@ -2,8 +2,6 @@ Partial Public Class GOPRI
 
     Inherits System.Windows.Forms.Form
 
-#Region " Windows フォーム デザイナで生成されたコード "
-
     '----------------------------------------------------------------
     'プリント設定・プレビュー
     '----------------------------------------------------------------
@@ -181,7 +179,5 @@ Partial Public Class GOPRI
 
     End Sub
 
-
-#End Region
 
 End Class
