@@ -1,5 +1,4 @@
 Partial Public Class Form3
-    Inherits System.Windows.Forms.Form
 
     Private Sub Button301_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button301.Click
         ' With nothing selected, SelectedIndex is -1, so D becomes 0 and is caught by the range

@@ -1,12 +1,7 @@
 Option Strict Off
 Option Explicit On
 
-Imports VB = Microsoft.VisualBasic
-Imports System.Drawing.Printing
-Imports System.Drawing.Text
-
 Partial Public Class GOPRI
-	Inherits System.Windows.Forms.Form
 	
 	Private Sub PrintDocument2_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument2.PrintPage
 		Call PrintSetting(e)

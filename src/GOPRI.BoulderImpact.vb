@@ -1,9 +1,4 @@
-Imports System.Drawing.Printing
-Imports System.Runtime.InteropServices.Marshal
-
-
 Partial Public Class GOPRI
-    Inherits System.Windows.Forms.Form
 
     ''' <summary>
     ''' Draws one report page. The shared frame, grid, date, page number and footer go first, then

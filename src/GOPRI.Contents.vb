@@ -1,7 +1,6 @@
 Option Strict Off
 Option Explicit On
 Partial Public Class GOPRI
-	Inherits System.Windows.Forms.Form
 	
     ''' <summary>
     ''' Prints the table-of-contents page. It fills TAB with "page:heading" strings chosen by

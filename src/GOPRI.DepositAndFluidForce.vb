@@ -1,5 +1,4 @@
 Partial Public Class GOPRI
-    Inherits System.Windows.Forms.Form
 
     ''' <summary>
     ''' Prints the §4 page (run-out length, deposit width, deposit height). It never sets

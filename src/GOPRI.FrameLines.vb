@@ -1,7 +1,4 @@
-Imports System.Data.SqlClient
-
 Partial Public Class GOPRI
-    Inherits System.Windows.Forms.Form
 
     Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
 

@@ -1,7 +1,6 @@
 Imports System.Math
 
 Partial Public Class GOPRI
-    Inherits System.Windows.Forms.Form
 
     ''' <summary>
     ''' Builds the print preview for the report: reads the saved record file, turns every value into

@@ -1,9 +1,6 @@
 Option Strict Off
 Option Explicit On
-Imports System.Drawing.Printing
-Imports System.Drawing
 Partial Public Class GOPRI
-    Inherits System.Windows.Forms.Form
     'グローバル変数---------------------------
     '-----------------------------------------
     'ページ印刷処理**********************************************

@@ -1,10 +1,4 @@
-Imports System.Drawing
-Imports System.Drawing.Printing 'PrintDocument
-Imports System.Drawing.Drawing2D
-
-
 Partial Public Class GOPRI
-    Inherits System.Windows.Forms.Form
 
     ''' <summary>
     ''' Draws BPNON (with BPNOM for the "XX/TT" style) at the chosen corner, only when CheckBoxB is

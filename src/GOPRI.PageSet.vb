@@ -1,12 +1,4 @@
-#Region "Imports" 
-
-Imports System.Data.OleDb
-Imports System.Drawing.Printing
-
-#End Region
-
 Partial Public Class GOPRI
-    Inherits System.Windows.Forms.Form
 
     ''' <summary>
     ''' Shows the page picked in NumericUpDown1 in the preview control, using the document order

@@ -1,7 +1,6 @@
 Option Strict Off
 Option Explicit On
 Partial Public Class GOPRI
-    Inherits System.Windows.Forms.Form
 
     ''' <summary>
     ''' Prints the debris-flow peak discharge page: the formula for Ｑsp, the Ｑp and Ｃd steps with

@@ -1,5 +1,4 @@
 Partial Public Class GOPRI
-    Inherits System.Windows.Forms.Form
 
     '---------------------------------------------------------
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click

@@ -1,9 +1,4 @@
-Imports System
-Imports System.Drawing.Printing
-Imports System.Data.OleDb
-Imports System.Management
 Partial Public Class GOPRI
-    Inherits System.Windows.Forms.Form
 
     ''' <summary>
     ''' PageCount(4) picks which layout table is used, and NumericUpDown1.Value picks the entry in

@@ -1,5 +1,4 @@
 Partial Public Class GOPRI
-    Inherits System.Windows.Forms.Form
 
     ''' <summary>
     ''' Draws the print area frame (the margin bounds widened by 20) when WAKUSEN is 1.

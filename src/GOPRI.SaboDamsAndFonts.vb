@@ -1,5 +1,4 @@
 Partial Public Class GOPRI
-    Inherits System.Windows.Forms.Form
 
 #Region "印刷処理"
     '-----土石流整備量算定資料-----

@@ -1,12 +1,4 @@
-Imports System.Data.OleDb
-Imports Microsoft.Win32
-Imports System.Windows.Forms
-Imports Microsoft.VisualBasic
-Imports System.Math
-
-
 Partial Public Class GOPRI
-    Inherits System.Windows.Forms.Form
 
     ''' <summary>
     ''' Draws the single page of the debris-flow volume estimate. Every number printed here comes

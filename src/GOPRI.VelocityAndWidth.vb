@@ -1,7 +1,6 @@
 Option Strict Off
 Option Explicit On
 Partial Public Class GOPRI
-    Inherits System.Windows.Forms.Form
     ''' <summary>
     ''' Prints the flow velocity page: heading and source note, Manning's formula in symbols, the
     ''' same formula with report values, the result, then a legend.

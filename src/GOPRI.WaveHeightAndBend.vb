@@ -1,8 +1,6 @@
 Option Strict Off
 Option Explicit On
-Imports VB = Microsoft.VisualBasic
 Partial Public Class GOPRI
-	Inherits System.Windows.Forms.Form
 	
     Private Sub PrintDocument11_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument11.PrintPage
         Call PrintSetting(e)

@@ -1,7 +1,5 @@
 Option Strict Off
 Option Explicit On 
-Imports Microsoft.Win32
-Imports Microsoft.VisualBasic
 
 Partial Public Class GOPRI
     Inherits System.Windows.Forms.Form
