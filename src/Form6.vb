@@ -19,7 +19,7 @@ Public Class Form6
 
         Radio601.Checked = (D(41) = 1)
         Radio602.Checked = (D(41) = 2)
-        NumericUpDown601.Value = CDec(Math.Min(Math.Max(D(42), 0), 40))
+        NumericUpDown601.Value = Math.Min(Math.Max(D(42), 0), 40)
         For I = 0 To DataGridView601.RowCount - 1
             For I1 = 1 To 7
                 DataGridView601.Rows(I).Cells(I1).Value = B(I, I1)
@@ -29,7 +29,7 @@ Public Class Form6
 
     ' The table has one row per dam.
     Private Sub NumericUpDown601_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown601.ValueChanged
-        DataGridView601.RowCount = CInt(NumericUpDown601.Value)
+        DataGridView601.RowCount = NumericUpDown601.Value
         For I = 0 To DataGridView601.RowCount - 1
             DataGridView601.Rows(I).Cells(0).Value = I + 1
         Next I
